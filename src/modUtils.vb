@@ -1,0 +1,15 @@
+Module modUtils
+    Public Function DownloadFile(ByVal downloadUrl As String) As String
+        Dim req As System.Net.WebRequest
+        req = System.Net.WebRequest.Create(downloadUrl)
+        Dim resp As System.Net.WebResponse
+        Try
+            resp = req.GetResponse
+        Catch ex As Exception
+            Return ""
+        End Try
+
+        Dim respStream As New System.IO.StreamReader(resp.GetResponseStream())
+        Return respStream.ReadToEnd()
+    End Function
+End Module
