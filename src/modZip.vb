@@ -40,10 +40,8 @@ Module modZip
         Dim oFI As New System.IO.FileInfo(FullPath)
         Dim sNewPath As String = oFI.DirectoryName & "\" & NewName & ".zip"
         Try
-            If oFI.Name <> NewName & ".zip" Then
-                If System.IO.File.Exists(sNewPath) Then Return False
-                System.IO.File.Move(FullPath, sNewPath)
-            End If
+            ' File.Move refuses a target that exists; a change of case alone is a rename.
+            If oFI.Name <> NewName & ".zip" Then System.IO.File.Move(FullPath, sNewPath)
         Catch ex As Exception
             Return False
         End Try

@@ -5,7 +5,8 @@
 Module Harness
 
     Public Folder As String
-    Private ReadOnly Pending As New List(Of Func(Of Form, Boolean))
+    Private ReadOnly Pending As New List(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private ReadOnly Seen As New Dictionary(Of Form, DateTime)
     Private WithEvents Ticker As Timer
     ''' <summary>Captions of the message boxes answered, in order.</summary>
     Public ReadOnly Captions As New List(Of String)
@@ -45,43 +46,59 @@ Module Harness
         Return Directory.GetFiles(Folder & "/" & subFolder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(n) n).ToArray()
     End Function
 
-    ''' <summary>Answers the next form of type T that shows; each form goes to the first handler that takes it.</summary>
+    ''' <summary>Answers the next form of type T that shows.</summary>
     Public Sub Answer(Of T As Form)(ByVal act As Action(Of T))
-        Enqueue(Function(f)
-                    If Not TypeOf f Is T Then Return False
-                    act(CType(f, T))
-                    Return True
-                End Function)
+        Enqueue(Function(f) TypeOf f Is T, Sub(f) act(CType(f, T)))
     End Sub
 
-    ''' <summary>Clicks a button of the next message box (or InputBox) and notes its caption.</summary>
+    ''' <summary>Clicks a button of the next message box, InputBox or folder browser, typing text first if given.</summary>
     Public Sub AnswerBox(ByVal button As String, Optional ByVal text As String = Nothing)
-        Enqueue(Function(f)
-                    Dim b As Button = AllControls(f).OfType(Of Button)().FirstOrDefault(Function(c) c.Text.Replace("&", "") = button)
-                    If b Is Nothing OrElse f.GetType().Assembly Is GetType(frmMAIN).Assembly Then Return False
+        Enqueue(Function(f) f.GetType().Assembly IsNot GetType(frmMAIN).Assembly AndAlso FindButton(f, button) IsNot Nothing,
+                Sub(f)
                     If text IsNot Nothing Then AllControls(f).OfType(Of TextBox)().First().Text = text
-                    Captions.Add(f.Text)
-                    b.PerformClick()
-                    Return True
-                End Function)
+                    FindButton(f, button).PerformClick()
+                End Sub)
     End Sub
+
+    Private Function FindButton(ByVal f As Form, ByVal text As String) As Button
+        Return AllControls(f).OfType(Of Button)().FirstOrDefault(Function(c) c.Text.Replace("&", "") = text)
+    End Function
 
     Private Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
-    Private Sub Enqueue(ByVal handler As Func(Of Form, Boolean))
-        Pending.Add(handler)
+    Private Sub Enqueue(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        Pending.Add(Tuple.Create(match, act))
         If Ticker Is Nothing Then
             Ticker = New Timer With {.Interval = 50}
             Ticker.Start()
         End If
     End Sub
 
+    ''' <summary>
+    ''' Hands each modal dialog that shows to the first handler that takes it, outside the tick
+    ''' so that the handler may open further dialogs, and notes its caption. A dialog left
+    ''' unanswered for 10 s is closed, so that a test fails instead of hanging.
+    ''' </summary>
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            Dim handler As Func(Of Form, Boolean) = Pending.FirstOrDefault(Function(h) f.Visible AndAlso h(f))
-            If handler IsNot Nothing Then Pending.Remove(handler)
+            If Not f.Visible OrElse Not f.Modal OrElse Seen.ContainsKey(f) AndAlso Seen(f) = DateTime.MinValue Then Continue For
+            If Not Seen.ContainsKey(f) Then
+                Seen(f) = DateTime.Now
+                AddHandler f.VisibleChanged, Sub() Seen.Remove(f)
+            End If
+            Dim handler = Pending.FirstOrDefault(Function(h) h.Item1(f))
+            If handler IsNot Nothing Then
+                Pending.Remove(handler)
+                Seen(f) = DateTime.MinValue
+                Captions.Add(f.Text)
+                f.BeginInvoke(Sub() handler.Item2.Invoke(f))
+            ElseIf (DateTime.Now - Seen(f)).TotalSeconds > 10 Then
+                Seen(f) = DateTime.MinValue
+                Captions.Add("UNANSWERED " & f.Text)
+                f.Dispose()
+            End If
         Next
     End Sub
 
@@ -100,13 +117,16 @@ Module Harness
         Return frm
     End Function
 
-    ''' <summary>Selects the grid rows at the given indexes, as a click does.</summary>
-    Public Sub SelectRows(ByVal frm As frmMAIN, ParamArray indexes As Integer())
+    ''' <summary>Selects one grid row, as a click does.</summary>
+    Public Sub SelectRow(ByVal frm As frmMAIN, ByVal index As Integer)
         Dim grid As DataGridView = frm.ugTitles
         grid.ClearSelection()
-        For Each i As Integer In indexes
-            grid.Rows(i).Selected = True
-        Next
+        grid.Rows(index).Selected = True
+    End Sub
+
+    ''' <summary>Presses a key on frmMAIN, which sees it first (KeyPreview).</summary>
+    Public Sub Press(ByVal frm As frmMAIN, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(key)})
     End Sub
 
     Public Function Cell(ByVal row As Integer, ByVal column As String) As String
