@@ -5,7 +5,7 @@ Public Class frmBadFiles
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

@@ -19,12 +19,12 @@ Public Class frmEditFile
         If sArtist = "" Then sArtist = Blank
         If sTitle = "" Then sTitle = Blank
         Cancelled = False
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Cancelled = True
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

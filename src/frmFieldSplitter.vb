@@ -23,7 +23,7 @@ Public Partial Class frmFieldSplitter
 
 	Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 		' Nothing is written back, so Config keeps its previous choices.
-		Dispose()
+		Close()
 	End Sub
 
 	Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
@@ -36,7 +36,7 @@ Public Partial Class frmFieldSplitter
         Config.ddlAppendInsert = ddlAppendInsert.SelectedIndex
         Config.ddlDestinationField = ddlDestinationField.SelectedIndex
 
-		Dispose()
+		Close()
 	End Sub
 
 End Class

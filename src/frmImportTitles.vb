@@ -69,13 +69,13 @@ Public Class frmImportTitles
         SaveConfig()
 
         Cancelled = False
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Cancelled = True
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

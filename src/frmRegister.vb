@@ -22,11 +22,11 @@ Public Class frmRegister
         Else
             MsgBox("The key could not be activated.  MZM stays in Trial Mode.", MsgBoxStyle.Exclamation, "Not Registered")
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

@@ -109,6 +109,9 @@ Public Class JobTests
                                End Sub)
         frm.cmEdit.PerformClick()
         Assert.Equal({"SC1-01 - Brian May - !.zip"}, Songs())
+        ' The Cancel must not stop the next bulk action.
+        Press(frm, Keys.S)
+        Assert.Equal({"SC1-01 - ! - Brian May.zip"}, Songs())
     End Sub
 
     <Fact>
