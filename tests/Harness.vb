@@ -105,7 +105,7 @@ Module Harness
     ''' <summary>
     ''' Opens frmMAIN as Sub Main does and imports the songs folder through frmImportTitles.
     ''' </summary>
-    Public Function Open(Optional ByVal verify As Boolean = False, Optional ByVal synchronize As Boolean = False) As frmMAIN
+    Public Function Open(Optional ByVal verify As Boolean = False, Optional ByVal synchronize As Boolean = False, Optional ByVal prepare As Action(Of frmMAIN) = Nothing) As frmMAIN
         Answer(Of frmImportTitles)(Sub(d)
                                        d.lblPath.Text = Folder & "/songs"
                                        d.cbTestZips.Checked = verify
@@ -113,6 +113,7 @@ Module Harness
                                        d.cmdOK.PerformClick()
                                    End Sub)
         Dim frm As New frmMAIN
+        If prepare IsNot Nothing Then prepare(frm)
         frm.Show()
         Return frm
     End Function

@@ -64,6 +64,18 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub Import_CancelOnTheProgressWindowStopsTheScan()
+        MakeZip("sc1-01_-_a_-_b", "a.mp3")
+        MakeZip("sc1-02_-_a_-_c", "a.mp3")
+        frm = Open(prepare:=Sub(f)
+                                Dim progress = CType(GetType(frmMAIN).GetField("Progress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), frmProgress)
+                                AddHandler progress.lbl2.TextChanged, Sub() If progress.lbl2.Text <> "" Then progress.cmdCancel.PerformClick()
+                            End Sub)
+        Assert.Equal(0, dtFiles.Rows.Count)
+        Assert.Equal({"sc1-01_-_a_-_b.zip", "sc1-02_-_a_-_c.zip"}, Songs())
+    End Sub
+
+    <Fact>
     Public Sub ImportDialog_RefusesEmptyPathRootAndMissingFolder()
         AnswerBox("OK")
         AnswerBox("OK")
@@ -115,8 +127,11 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Play_ExtractsIntoPlayFolder()
+    Public Sub Play_ClearsLeftoversAndExtractsIntoPlayFolder()
+        Directory.CreateDirectory(PlayPath)
+        File.WriteAllText(PlayPath & "/a.mp3", "left over")
         OpenOne("SC1-01 - Queen - Song")
+        Assert.Empty(Songs("Play"))
         ' The last step, Process.Start of the .mp3, needs the system's opener, which Mono lacks.
         Record.Exception(Sub() Press(frm, Keys.P))
         Assert.Equal({"a.cdg", "a.mp3"}, Songs("Play"))
