@@ -70,7 +70,6 @@ Partial Class frmEditFile
         '
         'txtDiscID
         '
-        Me.txtDiscID.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtDiscID.Location = New System.Drawing.Point(68, 41)
         Me.txtDiscID.Name = "txtDiscID"
         Me.txtDiscID.Size = New System.Drawing.Size(362, 20)

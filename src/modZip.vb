@@ -12,7 +12,8 @@ Module modZip
     Public sTRM As String = ""
 
     ''' <summary>
-    ''' Empties UnZipPath and extracts every file of the zip into it, without its folders.
+    ''' Empties UnZipPath and extracts every file of the zip into it, without its folders. The
+    ''' UnZip and Play folders are created here when missing.
     ''' </summary>
     Public Function UnZipFile(ByVal FullPath As String) As Boolean
         Try
