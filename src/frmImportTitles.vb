@@ -28,9 +28,8 @@ Public Class frmImportTitles
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
 
         FolderBrowserDialog1.SelectedPath = Config.ImportPath
-        FolderBrowserDialog1.ShowDialog()
-
-        ' The dialog result is not checked. Only an empty selection leaves the label unchanged.
+        ' Cancel or an empty selection leaves the label unchanged.
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If FolderBrowserDialog1.SelectedPath = "" Then Exit Sub
         lblPath.Text = FolderBrowserDialog1.SelectedPath
 

@@ -56,7 +56,7 @@ Module modMain
 
     Public Sub LoadConfig()
         ''initializes config settings
-        Config.ImportPath = "\Desktop"
+        Config.ImportPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         Config.ImportSubFolders = True
         Config.ExportBaltimorePath = ""
         Config.ExportStandardPath = ""
@@ -105,7 +105,7 @@ Module modMain
             Write(1, Config.RenameZipContents)
             Write(1, Config.TestZips)
         Catch e As Exception
-            'do nothing
+            MsgBox("Your settings could not be saved to " + ConfigPath + Chr(10) + Chr(10) + e.Message, MsgBoxStyle.Exclamation, "Settings Not Saved")
         End Try
         FileClose(1)
     End Sub

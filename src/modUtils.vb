@@ -9,7 +9,10 @@ Module modUtils
             Return ""
         End Try
 
-        Dim respStream As New System.IO.StreamReader(resp.GetResponseStream())
-        Return respStream.ReadToEnd()
+        Using resp
+            Using respStream As New System.IO.StreamReader(resp.GetResponseStream())
+                Return respStream.ReadToEnd()
+            End Using
+        End Using
     End Function
 End Module

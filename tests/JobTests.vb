@@ -45,6 +45,7 @@ Public Class JobTests
     Public Sub Import_ParsesRenamesAndCountsFailures()
         MakeZip("sc8125-01_-_queen_-_bohemian rhapsody", "a.mp3", "a.cdg")
         MakeZip("SC8125-02-Queen-Song", "b.mp3", "b.cdg")
+        MakeZip("SC8125-05 Queen Song", "e.mp3", "e.cdg")
         MakeZip("SC1-03 - NoCdg - Song", "c.mp3")
         File.SetAttributes(MakeZip("SC1-04 - Locked - Song", "d.mp3", "d.cdg"), FileAttributes.ReadOnly)
         AnswerBox("Yes")
@@ -54,10 +55,10 @@ Public Class JobTests
                                    f.cmdClose.PerformClick()
                                End Sub)
         frm = Open(verify:=True)
-        Assert.Equal(2, dtFiles.Rows.Count)
+        Assert.Equal(3, dtFiles.Rows.Count)
         Dim row As DataRow = dtFiles.Select("DiscID = 'SC8125-01'").Single()
         Assert.Equal({"Queen", "Bohemian Rhapsody"}, {row("Artist"), row("Title")})
-        Assert.Equal({"SC1-03 - NoCdg - Song.zip", "SC1-04 - Locked - Song.zip", "SC8125-01 - Queen - Bohemian Rhapsody.zip", "SC8125-02 - Queen - Song.zip"}, Songs())
+        Assert.Equal({"SC1-03 - NoCdg - Song.zip", "SC1-04 - Locked - Song.zip", "SC8125-01 - Queen - Bohemian Rhapsody.zip", "SC8125-02 - Queen - Song.zip", "SC8125-05 - ! - Queen Song.zip"}, Songs())
         Assert.Equal(2, list.Split({vbNewLine}, StringSplitOptions.RemoveEmptyEntries).Length)
         Assert.Contains("(Zip does not contain a cdg file or is corrupt)", list)
         Assert.Contains("SC1-04 - Locked - Song.zip   (File is Read-Only)", list)
@@ -94,13 +95,31 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Settings_ImportDialogSavesAndLoadConfigReadsBack()
+    Public Sub Settings_ImportDialogAndExitSaveAndLoadConfigReadsBack()
         frm = Open(verify:=True, synchronize:=True)
         Config = New modMain.ConfigurationType
         LoadConfig()
         Assert.Equal(Folder & "/songs", Config.ImportPath)
         Assert.True(Config.TestZips And Config.RenameZipContents And Config.ImportSubFolders)
+        frm.Hide()
+        ' Exit must close the window: the Closing handler saves Config.txt, then ends the program.
+        Answer(Of frmImportTitles)(Sub(d) d.cmdCancel.PerformClick())
+        Dim probe As New ExitProbe
+        frm = probe
+        probe.Show()
+        probe.menuExit.PerformClick()
+        Assert.True(probe.ClosingRaised)
     End Sub
+
+    ''' <summary>Records the Closing event instead of raising it, as its handler's End would stop the test run.</summary>
+    Private Class ExitProbe
+        Inherits frmMAIN
+        Public ClosingRaised As Boolean
+        Protected Overrides Sub OnClosing(ByVal e As ComponentModel.CancelEventArgs)
+            ClosingRaised = True
+            e.Cancel = True
+        End Sub
+    End Class
 
     <Fact>
     Public Sub Edit_OkRenamesAndCancelChangesNothing()
