@@ -1,4 +1,4 @@
-''' <summary>One test a job of shared/JOBS.md, each through frmMAIN as the program joins it.</summary>
+''' <summary>One test for each thing a user does from the main window, driven through frmMAIN.</summary>
 Public Class JobTests
     Implements IDisposable
 

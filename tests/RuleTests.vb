@@ -1,4 +1,4 @@
-''' <summary>The rules the jobs rest on: parsing, capitals, Baltimore names, zip work, registration.</summary>
+''' <summary>The rules the user actions rest on: parsing, capitals, Baltimore names, zip work, registration.</summary>
 Public Class RuleTests
 
     Public Sub New()
